@@ -1,0 +1,2 @@
+Public Class Form2
+End Class
