@@ -232,8 +232,8 @@ Public Class Form6
                             num_integer = 0
                         End If
                         mat_n(y2, 0, 2) = (num_integer) '前期庫存有剩餘
-                        mat_n(y2, 0, 3) = (Math.Round(mat_n(0, 0, 1) * loss_risk)) '物資流失=損失的物資*商品流失比率
-                        mat_n(y2, 0, 4) = (Math.Round(mat_n(0, 0, 1) * report_risk)) '物資報廢=損失的物資*物資報廢比率
+                        mat_n(y2, 0, 3) = (Math.Round(mat_n(y2, 0, 1) * loss_risk)) '物資流失=損失的物資*商品流失比率
+                        mat_n(y2, 0, 4) = (Math.Round(mat_n(y2, 0, 1) * report_risk)) '物資報廢=損失的物資*物資報廢比率
                         num_integer = mat_n(y2, 0, 1) - mat_n(y2, 0, 3) * carbon_pro
                         mat_n(y2, 0, 5) = Math.Round(num_integer) '收回的商品=損失的物資*商品流失比率(商品流失後，回收的商品)
                         '計算回收產品
@@ -241,7 +241,7 @@ Public Class Form6
                         mat_n(y2, 0, 6) = (Math.Round(num_integer)) '計算回收產品
                         '計算期末庫存
                         num_integer = (mat_n(y2 - 1, 11, 1) - mat_n(y2 - 1, 11, 5)) * carbon_pro
-                        mat_n(y2, 0, 7) = Math.Round(mat_n(y2, 0, 2) + mat_n(0, 0, 1) * carbon_pro - mat_n(y2, 0, 3) - mat_n(y2, 0, 4)) '期末庫存=期初庫存 + 接收的物資 + 流失的物資
+                        mat_n(y2, 0, 7) = Math.Round(mat_n(y2, 0, 2) + mat_n(y2, 0, 1) * carbon_pro - mat_n(y2, 0, 3) - mat_n(y2, 0, 4)) '期末庫存=期初庫存 + 接收的物資 + 流失的物資
                         num_integer = mat_n(y2, 1, 1) - mat_n(y2, 0, 7) '(m=1)缺貨=下月需求-當月收回品資
                         If num_integer > 0 Then '因為如果都沒有不足，則將兩個值改為0
                             mat_n(y2, 0, 8) = Math.Round(num_integer)  '缺貨
