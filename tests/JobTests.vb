@@ -32,10 +32,10 @@ Public Class JobTests
     End Sub
 
     ''' <summary>
-    ''' Enters the opening stock in Form1 and the figures in Form2, opens Form6, chooses the years
-    ''' and clicks 計算.
+    ''' Enters the opening stock in Form1 and the figures in Form2, opens Form6 and chooses the
+    ''' years.
     ''' </summary>
-    Private Shared Sub Simulate(years As String, Optional carbon As String = "300")
+    Private Shared Sub EnterFigures(years As String, Optional carbon As String = "300")
         Forms.Form1.Show()
         Forms.Form1.TextBox1.Text = "10000"
         Forms.Form1.Button1.PerformClick()
@@ -46,6 +46,13 @@ Public Class JobTests
         Forms.Form2.TextBox16.Text = carbon
         Forms.Form1.Button2.PerformClick()
         Forms.Form6.ComboBox1.SelectedItem = years
+    End Sub
+
+    ''' <summary>
+    ''' Enters the figures and clicks 計算.
+    ''' </summary>
+    Private Shared Sub Simulate(years As String, Optional carbon As String = "300")
+        EnterFigures(years, carbon)
         Forms.Form6.Button2.PerformClick()
     End Sub
 
@@ -110,14 +117,8 @@ Public Class JobTests
     <Fact>
     Public Sub Weights_NotSummingToOneWarnAndStillRun()
         OnOwnThread(Sub()
-                        Forms.Form1.Show()
-                        Forms.Form1.Button2.PerformClick()
+                        EnterFigures("1")
                         Forms.Form6.TextBox8.Text = "0.5"
-                        Forms.Form6.ComboBox1.SelectedItem = "1"
-                        Forms.Form1.TextBox1.Text = "10000"
-                        For Each box In {Forms.Form2.TextBox12, Forms.Form2.TextBox13, Forms.Form2.TextBox14, Forms.Form2.TextBox15, Forms.Form2.TextBox16}
-                            box.Text = "10"
-                        Next
                         Assert.Equal("權重設定有誤", MessageOf(Forms.Form6.Button2))
                         Assert.Equal(3, Forms.Form6.DataGridView1.RowCount)
                     End Sub)
