@@ -187,6 +187,8 @@ Public Class Form5
 
         Chart1.Series.Clear()
         Chart1.ChartAreas.Clear()
+        ' Button1 clears the legends, and only a legend shows the series names here.
+        If Chart1.Legends.Count = 0 Then Chart1.Legends.Add(New Legend())
         Chart1.Palette = ChartColorPalette.BrightPastel
 
         ' 1. 建立並設定 ChartArea
@@ -239,7 +241,7 @@ Public Class Form5
             End If
         Next
         ' Every point has an empty X value, so axis labels and ticks would carry no information.
-        ' Scenario names appear only as series names.
+        ' Scenario names appear only as series names, in the legend.
         Chart1.ChartAreas("BarArea").AxisX.LabelStyle.Enabled = False
         Chart1.ChartAreas("BarArea").AxisX.MajorTickMark.Enabled = False
 

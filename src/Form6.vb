@@ -117,7 +117,7 @@ Public Class Form6
     End Sub
     Private Sub calculate_30(year As Integer, risk As Integer)
         Dim totalValue As Integer '每年給養筆數
-        Dim r As New Random
+        Static r As New Random
         ' 72 slots cover 12 months for at most 6 years, matching mat_n.
         Dim ran_std_number(71) As Integer
         Dim total As Integer = 29
@@ -241,7 +241,7 @@ Public Class Form6
                         mat_n(y2, 0, 6) = (Math.Round(num_integer)) '計算回收產品
                         '計算期末庫存
                         num_integer = (mat_n(y2 - 1, 11, 1) - mat_n(y2 - 1, 11, 5)) * carbon_pro
-                        mat_n(y2, 0, 7) = Math.Round(mat_n(y2, 0, 2) + mat_n(y2, 0, 1) * carbon_pro - mat_n(y2, 0, 3) - mat_n(y2, 0, 4)) '期末庫存=期初庫存 + 接收的物資 + 流失的物資
+                        mat_n(y2, 0, 7) = Math.Round(mat_n(y2, 0, 2) + mat_n(y2, 0, 1) * carbon_pro - mat_n(y2, 0, 3) - mat_n(y2, 0, 4) + mat_n(y2, 0, 6)) '期末庫存=期初庫存 + 接收的物資 + 流失的物資
                         num_integer = mat_n(y2, 1, 1) - mat_n(y2, 0, 7) '(m=1)缺貨=下月需求-當月收回品資
                         If num_integer > 0 Then '因為如果都沒有不足，則將兩個值改為0
                             mat_n(y2, 0, 8) = Math.Round(num_integer)  '缺貨
@@ -302,10 +302,9 @@ Public Class Form6
 
             '1.計算該服務一段時間的平均循環平均次數
             Dim num1 As Double
-            ' Without an initializer, these locals keep their values from the previous pass of the
-            ' For y loop under VB rules, so each pass's ratio covers every pass so far. The same
-            ' holds for carbon_cycles and carbon_cycles_cost below.
-            Dim cycles1, cycles2 As Long
+            ' The initializers start each pass of the For y loop from 0, so each pass covers its own
+            ' months only. The same holds for carbon_cycles and carbon_cycles_cost below.
+            Dim cycles1 As Long = 0, cycles2 As Long = 0
             num1 = 0
 
             For y2 = 1 To year
@@ -326,8 +325,8 @@ Public Class Form6
 
             '2.計算該服務總服務期間內的平均碳排
             '剩下未解雇的庫存，將在下一期繼續銷售
-            Dim carbon_cycles As Long
-            Dim carbon_cycles_cost As Long
+            Dim carbon_cycles As Long = 0
+            Dim carbon_cycles_cost As Long = 0
             Dim num As Double
             Dim avg_carbon As Single
             Dim value2 As Single
@@ -400,11 +399,10 @@ Public Class Form6
             sum_cycles = cycles(i, 0) + sum_cycles
             sum_cost = cycles(i, 1) + sum_cost
             sum_carbon = cycles(i, 2) + sum_carbon
-            ' The ratio is taken on running totals, so ratio_norm(i) holds the cumulative ratio
-            ' after pass i. The final sum_ratio is the total of cycles(,2) over the total of
-            ' cycles(,1), and it is not divided by 30 below.
+            ' ratio_norm(i) holds pass i's own ratio. The final sum_ratio is the total of cycles(,2)
+            ' over the total of cycles(,1), and it is not divided by 30 below.
             sum_ratio = sum_carbon / sum_cost
-            ratio_norm(i) = sum_ratio
+            ratio_norm(i) = cycles(i, 2) / cycles(i, 1)
             ' Net benefit is summed in millions, so 2,500,000 adds 2.5.
             sum_pure = cycles(i, 3) / 1000000 + sum_pure
         Next

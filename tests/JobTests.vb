@@ -101,7 +101,15 @@ Public Class JobTests
                             For column = 6 To 11
                                 Assert.InRange(CSng(Cell(row, column)), 0.0F, 1.0F)
                             Next
+                            ' A pass of its own sells at most 10000 a month at 50, so 6 million a year.
+                            Assert.InRange(CSng(Cell(row, 5)), 0.0F, 6.0F * (row \ 3 + 1))
                         Next
+                        ' The second January closes like the months after it, with what December returned.
+                        Dim n = CType(GetType(Form6).GetField("mat_n", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Forms.Form6), Integer(,,))
+                        Dim closing = Function(m As Integer, returned As Double) n(1, m, 2) + n(1, m, 1) * returned - n(1, m, 3) - n(1, m, 4) + n(1, m, 6)
+                        Dim top = Enumerable.Range(1, 11).OrderBy(Function(m) n(1, m, 1)).Last()
+                        Dim rate = (n(1, top, 7) - closing(top, 0)) / n(1, top, 1)
+                        Assert.InRange(n(1, 0, 7) - closing(0, rate), -2.0, 2.0)
                     End Sub)
     End Sub
 
@@ -173,6 +181,8 @@ Public Class JobTests
                         Next
                         Forms.Form5.Button1.PerformClick()
                         Assert.Equal(3, chart.Series.Single().Points.Count)
+                        Forms.Form5.Button3.PerformClick()
+                        Assert.Single(chart.Legends)
                         Forms.Form5.Button2.PerformClick()
                         Assert.Equal(Enumerable.Range(6, 5).Select(Function(c) Forms.Form6.DataGridView1.Columns(c).HeaderText), chart.Series.Select(Function(s) s.Name))
                         Assert.All(chart.Series, Sub(s)
