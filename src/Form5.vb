@@ -45,9 +45,6 @@ Public Class Form5
         series.LabelFormat = "0.000" ' 設定標示的格式為 0.000
 
 
-        ' 3. 建立並準備長條圖的 DataPoint
-        Dim at As New DataVisualization.Charting.DataPoint
-
         ' 3. 將 DataGridView 的資料逐行加入資料點集合
         For row As Integer = 0 To Form6.DataGridView1.RowCount - 1
 

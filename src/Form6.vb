@@ -116,7 +116,6 @@ Public Class Form6
         Next
     End Sub
     Private Sub calculate_30(year As Integer, risk As Integer)
-        Dim totalValue As Integer '每年給養筆數
         Static r As New Random
         ' 72 slots cover 12 months for at most 6 years, matching mat_n.
         Dim ran_std_number(71) As Integer
@@ -182,7 +181,6 @@ Public Class Form6
                     str_year = year & "_高"
             End Select
 
-            totalValue = 0
             '產生(初始值 n=11)
             For i = 0 To 12 * year - 1
                 ' The upper bound of Next is exclusive, so monthly demand is 201 to 10000 and
@@ -240,7 +238,6 @@ Public Class Form6
                         num_integer = (mat_n(y2 - 1, 11, 1) - mat_n(y2 - 1, 11, 5)) * carbon_pro
                         mat_n(y2, 0, 6) = (Math.Round(num_integer)) '計算回收產品
                         '計算期末庫存
-                        num_integer = (mat_n(y2 - 1, 11, 1) - mat_n(y2 - 1, 11, 5)) * carbon_pro
                         mat_n(y2, 0, 7) = Math.Round(mat_n(y2, 0, 2) + mat_n(y2, 0, 1) * carbon_pro - mat_n(y2, 0, 3) - mat_n(y2, 0, 4) + mat_n(y2, 0, 6)) '期末庫存=期初庫存 + 接收的物資 + 流失的物資
                         num_integer = mat_n(y2, 1, 1) - mat_n(y2, 0, 7) '(m=1)缺貨=下月需求-當月收回品資
                         If num_integer > 0 Then '因為如果都沒有不足，則將兩個值改為0
@@ -305,7 +302,6 @@ Public Class Form6
             ' The initializers start each pass of the For y loop from 0, so each pass covers its own
             ' months only. The same holds for carbon_cycles and carbon_cycles_cost below.
             Dim cycles1 As Long = 0, cycles2 As Long = 0
-            num1 = 0
 
             For y2 = 1 To year
                 For m2 = 1 To 12 '1個月
@@ -318,20 +314,13 @@ Public Class Form6
             ' Long / Long yields Double, so a zero sum of opening stock gives Infinity or NaN
             ' rather than an exception.
             num1 = cycles2 / cycles1
-            Dim value1 As Single
-            value1 = Math.Round(num1, 3)
-            cycles(y, 0) = value1
+            cycles(y, 0) = Math.Round(num1, 3)
 
 
             '2.計算該服務總服務期間內的平均碳排
             '剩下未解雇的庫存，將在下一期繼續銷售
             Dim carbon_cycles As Long = 0
             Dim carbon_cycles_cost As Long = 0
-            Dim num As Double
-            Dim avg_carbon As Single
-            Dim value2 As Single
-            Dim value3 As Single
-            Dim carboncycles As Long
 
             For y2 = 1 To year
                 For m2 = 1 To 12 '1個月
@@ -347,18 +336,13 @@ Public Class Form6
             ' Dividing by cycles2, the total demand, gives the figure per unit demanded. The Form2
             ' text goes through CInt, so decimals are rounded and non-numeric text throws.
             num1 = Math.Round(num1 / cycles2, 3)
-            avg_carbon = num1
             cycles(y, 1) = num1
 
-            '修改加上所有不足的庫存(已解雇與未解雇均計算碳排)
-            carboncycles = cycles1 + cycles2 '未解雇期末庫存 '計算解雇的售貨
-            num = 1 - loss_risk - report_risk
             '========================================================================================================================================
 
             num1 = CSng(Form2.TextBox16.Text) '單一產品服務之碳排
             num1 = num1 * cycles1 / cycles2 '基於同價格計算每年關身的碳排
-            value2 = Math.Round(num1, 3)
-            cycles(y, 2) = value2
+            cycles(y, 2) = Math.Round(num1, 3)
 
             '3.計算該服務總服務期間內的總成本
             '首先我們決定未解雇的(最後的庫存)與解雇的(銷貨)售貨金額
@@ -367,8 +351,7 @@ Public Class Form6
             '客戶已付費的，此存貨會消耗一比例的碳排費用，以解雇的量排放
             '剩下未解雇的庫存，將在下一期繼續銷售
             num1 = cycles2 * CInt(Form2.TextBox15.Text) - CInt(Form2.TextBox12.Text) * carbon_cycles_cost - CInt(Form2.TextBox13.Text) * carbon_cycles
-            value3 = Math.Round(num1, 3)
-            cycles(y, 3) = value3
+            cycles(y, 3) = Math.Round(num1, 3)
         Next
 
         '最佳化(資料庫)
