@@ -128,56 +128,56 @@ Public Class Form6
         Dim num_integer As Integer
         For y = 0 To total
             '隨機產生風險
-            Dim loss_min As Single '最小值
-            Dim loss_max As Single '最大值
-            Dim carbon_pro As Single '概率
+            Dim rate_min As Single '最小值
+            Dim rate_max As Single '最大值
+            Dim return_rate As Single '概率
 
             '計算之前先確認風險
             Dim loss_risk As Single
-            Dim report_risk As Single
+            Dim scrap_risk As Single
             ' Only 0, 1 and 2 are handled, and the only caller passes exactly these. Any other
             ' value would leave every rate at 0 and str_year unset.
             Select Case risk
                 Case 0
-                    loss_min = 0.005
-                    loss_max = 0.02
+                    rate_min = 0.005
+                    rate_max = 0.02
                     ' Each pass draws its rates uniformly within the band. Low-risk loss is 0.005
                     ' + 0.015 × 0.5 = 0.0125 when NextDouble returns 0.5.
-                    loss_risk = loss_min + (loss_max - loss_min) * r.NextDouble()
+                    loss_risk = rate_min + (rate_max - rate_min) * r.NextDouble()
 
-                    loss_min = 0.005
-                    loss_max = 0.01
-                    report_risk = loss_min + (loss_max - loss_min) * r.NextDouble()
+                    rate_min = 0.005
+                    rate_max = 0.01
+                    scrap_risk = rate_min + (rate_max - rate_min) * r.NextDouble()
 
-                    loss_min = 0.95
-                    loss_max = 0.99
-                    carbon_pro = loss_min + (loss_max - loss_min) * r.NextDouble()
+                    rate_min = 0.95
+                    rate_max = 0.99
+                    return_rate = rate_min + (rate_max - rate_min) * r.NextDouble()
                     str_year = year & "_低"
                 Case 1
-                    loss_min = 0.02
-                    loss_max = 0.05
-                    loss_risk = loss_min + (loss_max - loss_min) * r.NextDouble()
+                    rate_min = 0.02
+                    rate_max = 0.05
+                    loss_risk = rate_min + (rate_max - rate_min) * r.NextDouble()
 
-                    loss_min = 0.01
-                    loss_max = 0.03
-                    report_risk = loss_min + (loss_max - loss_min) * r.NextDouble()
+                    rate_min = 0.01
+                    rate_max = 0.03
+                    scrap_risk = rate_min + (rate_max - rate_min) * r.NextDouble()
 
-                    loss_min = 0.85
-                    loss_max = 0.95
-                    carbon_pro = loss_min + (loss_max - loss_min) * r.NextDouble()
+                    rate_min = 0.85
+                    rate_max = 0.95
+                    return_rate = rate_min + (rate_max - rate_min) * r.NextDouble()
                     str_year = year & "_中"
                 Case 2
-                    loss_min = 0.05
-                    loss_max = 0.1
-                    loss_risk = loss_min + (loss_max - loss_min) * r.NextDouble()
+                    rate_min = 0.05
+                    rate_max = 0.1
+                    loss_risk = rate_min + (rate_max - rate_min) * r.NextDouble()
 
-                    loss_min = 0.03
-                    loss_max = 0.08
-                    report_risk = loss_min + (loss_max - loss_min) * r.NextDouble()
+                    rate_min = 0.03
+                    rate_max = 0.08
+                    scrap_risk = rate_min + (rate_max - rate_min) * r.NextDouble()
 
-                    loss_min = 0.8
-                    loss_max = 0.85
-                    carbon_pro = loss_min + (loss_max - loss_min) * r.NextDouble()
+                    rate_min = 0.8
+                    rate_max = 0.85
+                    return_rate = rate_min + (rate_max - rate_min) * r.NextDouble()
                     str_year = year & "_高"
             End Select
 
@@ -204,15 +204,15 @@ Public Class Form6
                         ' so non-numeric text throws and fractions are rounded.
                         mat_n(0, 0, 2) = CInt(Form1.TextBox1.Text) - mat_n(0, 0, 1) '損失
                         mat_n(0, 0, 3) = Math.Round(mat_n(0, 0, 1) * loss_risk) '物資流失=損失的物資*商品流失比率
-                        mat_n(0, 0, 4) = Math.Round(mat_n(0, 0, 1) * report_risk) '物資報廢=損失的物資*物資報廢比率
+                        mat_n(0, 0, 4) = Math.Round(mat_n(0, 0, 1) * scrap_risk) '物資報廢=損失的物資*物資報廢比率
                         ' num_integer is Integer, so the fraction is rounded to even on assignment
                         ' and the Math.Round after it has nothing left to round. Demand 3000, loss
                         ' 30 and return rate 0.97 give 3000 - 29.1 = 2970.9, stored as 2971.
-                        num_integer = mat_n(0, 0, 1) - mat_n(0, 0, 3) * carbon_pro
+                        num_integer = mat_n(0, 0, 1) - mat_n(0, 0, 3) * return_rate
                         mat_n(0, 0, 5) = (Math.Round(num_integer)) '收回的商品=損失的物資*商品流失比率(商品流失後，回收的商品)
                         ' Worked case: start 10000, demand 3000, loss 30, scrap 21 and return rate
                         ' 0.97 give round(7000 + 2910 - 30 - 21) = 9859 closing stock.
-                        mat_n(0, 0, 7) = Math.Round(mat_n(0, 0, 2) + mat_n(0, 0, 1) * carbon_pro - mat_n(0, 0, 3) - mat_n(0, 0, 4)) '期末庫存=期初庫存 + 接收的物資 + 流失的物資
+                        mat_n(0, 0, 7) = Math.Round(mat_n(0, 0, 2) + mat_n(0, 0, 1) * return_rate - mat_n(0, 0, 3) - mat_n(0, 0, 4)) '期末庫存=期初庫存 + 接收的物資 + 流失的物資
                         num_integer = mat_n(0, 1, 1) - mat_n(0, 0, 7) '(m=1)缺貨=下月需求-當月收回品資
                         If num_integer > 0 Then '因為如果都沒有不足，則將兩個值改為0
                             mat_n(0, 0, 8) = Math.Round(num_integer)  '缺貨
@@ -231,14 +231,14 @@ Public Class Form6
                         End If
                         mat_n(y2, 0, 2) = (num_integer) '前期庫存有剩餘
                         mat_n(y2, 0, 3) = (Math.Round(mat_n(y2, 0, 1) * loss_risk)) '物資流失=損失的物資*商品流失比率
-                        mat_n(y2, 0, 4) = (Math.Round(mat_n(y2, 0, 1) * report_risk)) '物資報廢=損失的物資*物資報廢比率
-                        num_integer = mat_n(y2, 0, 1) - mat_n(y2, 0, 3) * carbon_pro
+                        mat_n(y2, 0, 4) = (Math.Round(mat_n(y2, 0, 1) * scrap_risk)) '物資報廢=損失的物資*物資報廢比率
+                        num_integer = mat_n(y2, 0, 1) - mat_n(y2, 0, 3) * return_rate
                         mat_n(y2, 0, 5) = Math.Round(num_integer) '收回的商品=損失的物資*商品流失比率(商品流失後，回收的商品)
                         '計算回收產品
-                        num_integer = (mat_n(y2 - 1, 11, 1) - mat_n(y2 - 1, 11, 5)) * carbon_pro
+                        num_integer = (mat_n(y2 - 1, 11, 1) - mat_n(y2 - 1, 11, 5)) * return_rate
                         mat_n(y2, 0, 6) = (Math.Round(num_integer)) '計算回收產品
                         '計算期末庫存
-                        mat_n(y2, 0, 7) = Math.Round(mat_n(y2, 0, 2) + mat_n(y2, 0, 1) * carbon_pro - mat_n(y2, 0, 3) - mat_n(y2, 0, 4) + mat_n(y2, 0, 6)) '期末庫存=期初庫存 + 接收的物資 + 流失的物資
+                        mat_n(y2, 0, 7) = Math.Round(mat_n(y2, 0, 2) + mat_n(y2, 0, 1) * return_rate - mat_n(y2, 0, 3) - mat_n(y2, 0, 4) + mat_n(y2, 0, 6)) '期末庫存=期初庫存 + 接收的物資 + 流失的物資
                         num_integer = mat_n(y2, 1, 1) - mat_n(y2, 0, 7) '(m=1)缺貨=下月需求-當月收回品資
                         If num_integer > 0 Then '因為如果都沒有不足，則將兩個值改為0
                             mat_n(y2, 0, 8) = Math.Round(num_integer)  '缺貨
@@ -257,15 +257,15 @@ Public Class Form6
                         End If
                         mat_n(y2, m2, 2) = (num_integer) '前期庫存有剩餘
                         mat_n(y2, m2, 3) = Math.Round(mat_n(y2, m2, 1) * loss_risk) '物資流失=損失的物資*商品流失比率
-                        mat_n(y2, m2, 4) = Math.Round(mat_n(y2, m2, 1) * report_risk) '物資報廢=損失的物資*物資報廢比率
-                        num_integer = mat_n(y2, m2, 1) - mat_n(y2, m2, 3) * carbon_pro
+                        mat_n(y2, m2, 4) = Math.Round(mat_n(y2, m2, 1) * scrap_risk) '物資報廢=損失的物資*物資報廢比率
+                        num_integer = mat_n(y2, m2, 1) - mat_n(y2, m2, 3) * return_rate
                         mat_n(y2, m2, 5) = Math.Round(num_integer) '收回的商品=損失的物資*商品流失比率(商品流失後，回收的商品)
                         '計算回收產品(未先進先出)
-                        num_integer = (mat_n(y2, m2 - 1, 1) - mat_n(y2, m2 - 1, 5)) * carbon_pro
+                        num_integer = (mat_n(y2, m2 - 1, 1) - mat_n(y2, m2 - 1, 5)) * return_rate
                         mat_n(y2, m2, 6) = Math.Round(num_integer) '計算回收產品
                         '計算庫存的商品(先進先出的實際計算)
                         '(((1)-(10))(4)+101(2)-(4)-(5))
-                        num_integer = (mat_n(y2, m2, 2) + mat_n(y2, m2, 1) * carbon_pro - mat_n(y2, m2, 3) - mat_n(y2, m2, 4)) + mat_n(y2, m2, 6)
+                        num_integer = (mat_n(y2, m2, 2) + mat_n(y2, m2, 1) * return_rate - mat_n(y2, m2, 3) - mat_n(y2, m2, 4)) + mat_n(y2, m2, 6)
                         mat_n(y2, m2, 7) = Math.Round(num_integer) '期末庫存=期初庫存 + 接收的物資 + 流失的物資
                         ' December's shortage is set below against next January's demand.
                         If m2 < 11 Then '因為第12個月只需要算歷史，故結束
