@@ -358,10 +358,10 @@ Public Class Form6
         '總計
         Dim max As Single
         Dim min As Single
-        Dim value_string1 As String
-        Dim value_string2 As String
-        Dim value_string3 As String
-        Dim value_string4 As String
+        Dim range_cycles As String
+        Dim range_carbon As String
+        Dim range_cost As String
+        Dim range_ratio As String
 
         Dim ratio_norm(29) As Single
 
@@ -402,7 +402,7 @@ Public Class Form6
         Next
         max = values.Max
         min = values.Min
-        value_string1 = min & "~" & max
+        range_cycles = min & "~" & max
         For i = 0 To 29
             ' Min-max scaling: with min 2 and max 4, a value of 3 scores 0.5. If all 30 values are
             ' equal, max - min is 0, so each term is NaN and the NaN carries into the composite
@@ -416,7 +416,7 @@ Public Class Form6
         Next
         max = values.Max
         min = values.Min
-        value_string2 = min & "~" & max
+        range_carbon = min & "~" & max
         For i = 0 To 29
             ' Carbon, cost and ratio are reversed (max - value), so lower raw values score nearer
             ' 1.
@@ -429,7 +429,7 @@ Public Class Form6
         Next
         max = values.Max
         min = values.Min
-        value_string3 = min & "~" & max
+        range_cost = min & "~" & max
         For i = 0 To 29
             sum_cost_norm = (max - values(i)) / (max - min) + sum_cost_norm
         Next
@@ -447,7 +447,7 @@ Public Class Form6
         sum_ratio_norm = sum_ratio_norm / 30
         max = Math.Round(max, 3)
         min = Math.Round(min, 3)
-        value_string4 = min & "~" & max
+        range_ratio = min & "~" & max
 
         '額外處理
         For i = 0 To 29
@@ -465,22 +465,22 @@ Public Class Form6
         max = Math.Round(max, 3)
         min = Math.Round(min, 3)
         ' This range uses "-" where the others use "~".
-        Dim value_string5 As String = min & "-" & max
+        Dim range_pure As String = min & "-" & max
 
 
         '最後計算
-        Dim num_last As Single
+        Dim composite_index As Single
 
-        Dim value11 As Single = TextBox8.Text
-        Dim value12 As Single = TextBox9.Text
-        Dim value13 As Single = TextBox10.Text
-        Dim value14 As Single = TextBox11.Text
-        Dim value15 As Single = TextBox1.Text
+        Dim weight_cycles As Single = TextBox8.Text
+        Dim weight_carbon As Single = TextBox9.Text
+        Dim weight_cost As Single = TextBox10.Text
+        Dim weight_ratio As Single = TextBox11.Text
+        Dim weight_pure As Single = TextBox1.Text
 
         ' Each scaled mean lies in 0 to 1, so with weights summing to 1 the index also lies in 0
         ' to 1. All weights 0.2 with all means 0.5 give 0.5. It uses the values before the
         ' rounding below.
-        num_last = sum_cycles_norm * value11 + sum_carbon_norm * value12 + sum_cost_norm * value13 + sum_ratio_norm * value14 + sum_pure_norm * value15
+        composite_index = sum_cycles_norm * weight_cycles + sum_carbon_norm * weight_carbon + sum_cost_norm * weight_cost + sum_ratio_norm * weight_ratio + sum_pure_norm * weight_pure
         convert(sum_cycles)
         convert(sum_carbon)
         convert(sum_cost)
@@ -492,7 +492,7 @@ Public Class Form6
         convert(sum_cost_norm)
         convert(sum_ratio_norm)
         convert(sum_pure_norm)
-        convert(num_last)
+        convert(composite_index)
 
         ' One row per scenario; str_year is the same in every pass, so the last pass's value
         ' labels the row.
@@ -508,13 +508,13 @@ Public Class Form6
         newRow(m_str(8)) = sum_cost_norm
         newRow(m_str(9)) = sum_ratio_norm
         newRow(m_str(10)) = sum_pure_norm
-        newRow(m_str(11)) = num_last
+        newRow(m_str(11)) = composite_index
         '範圍
-        newRow(m_str(12)) = value_string1
-        newRow(m_str(13)) = value_string2
-        newRow(m_str(14)) = value_string3
-        newRow(m_str(15)) = value_string4
-        newRow(m_str(16)) = value_string5
+        newRow(m_str(12)) = range_cycles
+        newRow(m_str(13)) = range_carbon
+        newRow(m_str(14)) = range_cost
+        newRow(m_str(15)) = range_ratio
+        newRow(m_str(16)) = range_pure
 
         myTable.Rows.Add(newRow)
         ' The grid is rebound after every added row to the table created in Button2_Click.
