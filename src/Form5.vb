@@ -48,14 +48,14 @@ Public Class Form5
         ' 3. 將 DataGridView 的資料逐行加入資料點集合
         For row As Integer = 0 To Form6.DataGridView1.RowCount - 1
 
-            Dim colorName As String = CStr(Form6.DataGridView1.Rows(row).Cells(0).Value) ' 取得情境名稱
+            Dim scenarioName As String = CStr(Form6.DataGridView1.Rows(row).Cells(0).Value) ' 取得情境名稱
             ' Column 11 holds the composite score. Non-numeric text or DBNull makes CSng throw,
             ' while an empty (Nothing) cell becomes 0.
             Dim value As Single = CSng(Form6.DataGridView1.Rows(row).Cells(11).Value) ' 取得評估指標值
             ' Rounds half to even by default. For example, 1.23456 becomes 1.235, which matches
             ' the "0.000" label.
             value = Math.Round(value, 3) ' 將值四捨五入到小數點下三位
-            series.Points.AddXY(colorName, value)
+            series.Points.AddXY(scenarioName, value)
 
         Next
         Chart1.Series.Add(series)
@@ -94,14 +94,14 @@ Public Class Form5
         ' scenario is one spoke and the five indicators line up on it.
         series.ChartType = DataVisualization.Charting.SeriesChartType.Radar
 
-        Dim ColorName As String
+        Dim scenarioName As String
         For Row As Integer = 0 To Form6.DataGridView1.RowCount - 1
 
-            ColorName = Form6.DataGridView1.Rows(Row).Cells(0).Value
+            scenarioName = Form6.DataGridView1.Rows(Row).Cells(0).Value
             ' Columns 6 to 10 hold the five normalised indicators, one column per series below.
             Dim value2 As Single = Form6.DataGridView1.Rows(Row).Cells(6).Value
             value2 = Math.Round(value2, 3) ' 將值四捨五入到小數點下三位
-            series.Points.AddXY(ColorName, value2)
+            series.Points.AddXY(scenarioName, value2)
 
         Next
         ' Drawing outlines instead of filled areas keeps all five overlapping series visible.
@@ -116,10 +116,10 @@ Public Class Form5
 
         For Row As Integer = 0 To Form6.DataGridView1.RowCount - 1
 
-            ColorName = Form6.DataGridView1.Rows(Row).Cells(0).Value
+            scenarioName = Form6.DataGridView1.Rows(Row).Cells(0).Value
             Dim value2 As Single = Form6.DataGridView1.Rows(Row).Cells(7).Value
             value2 = Math.Round(value2, 3) ' 將值四捨五入到小數點下三位
-            series2.Points.AddXY(ColorName, value2)
+            series2.Points.AddXY(scenarioName, value2)
 
         Next
         series2("RadarDrawingStyle") = "Line"
@@ -132,10 +132,10 @@ Public Class Form5
 
         For Row As Integer = 0 To Form6.DataGridView1.RowCount - 1
 
-            ColorName = Form6.DataGridView1.Rows(Row).Cells(0).Value
+            scenarioName = Form6.DataGridView1.Rows(Row).Cells(0).Value
             Dim value2 As Single = Form6.DataGridView1.Rows(Row).Cells(8).Value
             value2 = Math.Round(value2, 3) ' 將值四捨五入到小數點下三位
-            series3.Points.AddXY(ColorName, value2)
+            series3.Points.AddXY(scenarioName, value2)
 
         Next
         series3("RadarDrawingStyle") = "Line"
@@ -148,10 +148,10 @@ Public Class Form5
 
         For Row As Integer = 0 To Form6.DataGridView1.RowCount - 1
 
-            ColorName = Form6.DataGridView1.Rows(Row).Cells(0).Value
+            scenarioName = Form6.DataGridView1.Rows(Row).Cells(0).Value
             Dim value2 As Single = Form6.DataGridView1.Rows(Row).Cells(9).Value
             value2 = Math.Round(value2, 3) ' 將值四捨五入到小數點下三位
-            series4.Points.AddXY(ColorName, value2)
+            series4.Points.AddXY(scenarioName, value2)
 
         Next
         series4("RadarDrawingStyle") = "Line"
@@ -164,10 +164,10 @@ Public Class Form5
 
         For Row As Integer = 0 To Form6.DataGridView1.RowCount - 1
 
-            ColorName = Form6.DataGridView1.Rows(Row).Cells(0).Value
+            scenarioName = Form6.DataGridView1.Rows(Row).Cells(0).Value
             Dim value2 As Single = Form6.DataGridView1.Rows(Row).Cells(10).Value
             value2 = Math.Round(value2, 3) ' 將值四捨五入到小數點下三位
-            series5.Points.AddXY(ColorName, value2)
+            series5.Points.AddXY(scenarioName, value2)
 
         Next
         series5("RadarDrawingStyle") = "Line"
@@ -214,7 +214,7 @@ Public Class Form5
                Not IsDBNull(cellCategory) AndAlso Not IsDBNull(cellValue) Then
 
                     ' 驗證並轉換 DataType
-                    Dim colorName2 As String = cellCategory.ToString()
+                    Dim scenarioName As String = cellCategory.ToString()
                     Dim value As Single
                     ' Rows whose column 11 text does not parse as a number are skipped silently,
                     ' so they get no bar.
@@ -223,7 +223,7 @@ Public Class Form5
                         value = Math.Round(value, 3) ' 將值四捨五入到小數點下三位
                         ' --- 彩色長條圖 ---
 
-                        Dim series As New Series(colorName2)
+                        Dim series As New Series(scenarioName)
                         series.ChartType = DataVisualization.Charting.SeriesChartType.Bar
                         series.ChartArea = "BarArea"
                         series.IsValueShownAsLabel = True
