@@ -123,7 +123,7 @@ Public Class Form6
         ' Holds 30 passes with four results each: 0 average cycles, 1 weighted stock, returns and
         ' scrap per unit demand, 2 the Form2.TextBox16 figure scaled by stock over demand, and 3
         ' net benefit.
-        Dim cycles(29, 3) As Single '30年每年有4筆資料
+        Dim cycles(total, 3) As Single '30年每年有4筆資料
         Dim str_year As String
         Dim num_integer As Integer
         For y = 0 To total
@@ -363,7 +363,7 @@ Public Class Form6
         Dim range_cost As String
         Dim range_ratio As String
 
-        Dim ratio_norm(29) As Single
+        Dim ratio_norm(total) As Single
 
         '=======================1._標準化與平均(前面未解雇的備品，可以(降低)資料庫數值)=======================
         Dim sum_cycles As Single = 0
@@ -396,14 +396,14 @@ Public Class Form6
         sum_pure = sum_pure / 30
 
         '額外提供總計
-        Dim values(29) As Double
-        For i = 0 To 29
+        Dim values(total) As Double
+        For i = 0 To total
             values(i) = cycles(i, 0)
         Next
         max = values.Max
         min = values.Min
         range_cycles = min & "~" & max
-        For i = 0 To 29
+        For i = 0 To total
             ' Min-max scaling: with min 2 and max 4, a value of 3 scores 0.5. If all 30 values are
             ' equal, max - min is 0, so each term is NaN and the NaN carries into the composite
             ' index.
@@ -411,37 +411,37 @@ Public Class Form6
         Next
         sum_cycles_norm = sum_cycles_norm / 30
         '============================================================================================
-        For i = 0 To 29
+        For i = 0 To total
             values(i) = cycles(i, 2)
         Next
         max = values.Max
         min = values.Min
         range_carbon = min & "~" & max
-        For i = 0 To 29
+        For i = 0 To total
             ' Carbon, cost and ratio are reversed (max - value), so lower raw values score nearer
             ' 1.
             sum_carbon_norm = (max - values(i)) / (max - min) + sum_carbon_norm
         Next
         sum_carbon_norm = sum_carbon_norm / 30
         '============================================================================================
-        For i = 0 To 29
+        For i = 0 To total
             values(i) = cycles(i, 1)
         Next
         max = values.Max
         min = values.Min
         range_cost = min & "~" & max
-        For i = 0 To 29
+        For i = 0 To total
             sum_cost_norm = (max - values(i)) / (max - min) + sum_cost_norm
         Next
         sum_cost_norm = sum_cost_norm / 30
         '============================================================================================
         '將數值放到利潤最大化的範圍
-        For i = 0 To 29
+        For i = 0 To total
             values(i) = ratio_norm(i)
         Next
         max = values.Max
         min = values.Min
-        For i = 0 To 29
+        For i = 0 To total
             sum_ratio_norm = (max - values(i)) / (max - min) + sum_ratio_norm
         Next
         sum_ratio_norm = sum_ratio_norm / 30
@@ -450,12 +450,12 @@ Public Class Form6
         range_ratio = min & "~" & max
 
         '額外處理
-        For i = 0 To 29
+        For i = 0 To total
             values(i) = cycles(i, 3)
         Next
         max = values.Max
         min = values.Min
-        For i = 0 To 29
+        For i = 0 To total
             sum_pure_norm = (values(i) - min) / (max - min) + sum_pure_norm
         Next
         sum_pure_norm = sum_pure_norm / 30
